@@ -1,0 +1,12 @@
+Imports System.IO
+Public NotInheritable Class Splash
+
+    Private Sub Splash_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The relative path resolves against the working directory, not the executable's folder.
+        If Not System.IO.File.Exists("Data/database.mdb") Then
+            MsgBox("Databáze nebyla nalezena! Kontaktujte servis.", MsgBoxStyle.Critical, "Chyba")
+            Application.Exit()
+        End If
+    End Sub
+
+End Class
