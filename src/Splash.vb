@@ -5,7 +5,8 @@ Public NotInheritable Class Splash
         ' The relative path resolves against the working directory, not the executable's folder.
         If Not System.IO.File.Exists("Data/database.mdb") Then
             MsgBox("Databáze nebyla nalezena! Kontaktujte servis.", MsgBoxStyle.Critical, "Chyba")
-            Application.Exit()
+            ' Application.Exit from the splash thread leaves the main form to start; End stops the program.
+            End
         End If
     End Sub
 
