@@ -64,7 +64,7 @@ Public Class protoPreh
                     ' The name is padded or cut to exactly 30 characters and the weight
                     ' right-aligned in 12, so the columns line up.
                     txtData &= dataReader.GetString(2).PadRight(30).Substring(0, 30) & " " & dataReader.GetDateTime(3).ToShortDateString.PadRight(10) & " " & dataReader.GetDateTime(4).ToLongTimeString.PadRight(8) & " " & _
-                        dataReader.GetDouble(5).ToString("N").PadLeft(12) & Chr(13) & dataReader.GetValue(6).ToString & Chr(13) & "_".PadRight(60, "_"c) & Chr(13)
+                        dataReader.GetDouble(5).ToString("N").PadLeft(12) & vbCrLf & dataReader.GetValue(6).ToString & vbCrLf & "_".PadRight(60, "_"c) & vbCrLf
                 End While
                 dataReader.Close()
             Catch ex As Exception

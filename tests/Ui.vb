@@ -41,7 +41,7 @@ Public Class Ui
         End While
         ' A step that never came leaves its dialog open: close the dialogs so that the test ends.
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
-            If steps.Count > 0 AndAlso f.Modal Then f.BeginInvoke(New MethodInvoker(AddressOf f.Dispose))
+            If steps.Count > 0 AndAlso f.Modal Then f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
         Next
     End Sub
 
