@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Run as a program, "MultiScale.Tests.exe DIR STEP...", it starts MultiScale through its own Main
 ''' in DIR and works its windows by the steps, printing what they show: Splash, Form1 (its status
-''' bar and window state), close, Konec, or the button that answers a message box (Yes, No, OK).
+''' bar), close, Konec, About, AboutBox1 (its labels), or the button that answers a message box
+''' (Yes, No, OK).
 ''' The tests of the start and of the end run it, since the program ends its process.
 ''' </summary>
 Public Module Driver
@@ -29,8 +30,17 @@ Public Module Driver
             Case "Splash"
                 Return Function(f) Application.OpenForms.OfType(Of Splash).Any(Function(s) s.Visible) AndAlso Print("Splash")
             Case "Form1"
-                ' The status bar is filled at the end of Form1_Load.
-                Return Ui.On(Of Form1)(Function(f) f.TSVer.Text <> "Lic:" AndAlso Print("Form1|" & f.TSVersion.Text & "|" & f.TSAdapter.Text & "|" & f.TSVer.Text & "|" & f.WindowState.ToString))
+                Return Ui.On(Of Form1)(Function(f) Print("Form1|" & f.TSVersion.Text & "|" & f.TSAdapter.Text & "|" & f.TSVer.Text))
+            Case "About"
+                Return Ui.On(Of Form1)(Function(f)
+                                           Ui.Click(f, f.OAplikaciToolStripMenuItem)
+                                           Return True
+                                       End Function)
+            Case "AboutBox1"
+                Return Ui.On(Of AboutBox1)(Function(box)
+                                               Ui.Click(box.OKButton)
+                                               Return Print(String.Join("|", "About", box.LabelProductName.Text, box.LabelVersion.Text, box.LabelCopyright.Text))
+                                           End Function)
             Case "close"
                 Return Ui.On(Of Form1)(Function(f) f.BeginInvoke(New MethodInvoker(AddressOf f.Close)) IsNot Nothing)
             Case "Konec"

@@ -10,12 +10,23 @@ Public Class Ui
     Public ReadOnly Messages As New List(Of String)
     Public Log As Action(Of String) = Sub(s) Messages.Add(s)
     Private ReadOnly steps As New Queue(Of Func(Of Form, Boolean))
+    ' Mono shows a window before its Load has run; this flag of Mono's Form is set once it is shown.
+    Private Shared ReadOnly shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public ReadOnly Property Done As Boolean
         Get
             Return steps.Count = 0
         End Get
     End Property
+
+    ''' <summary>Lets a window that is shown without a dialog work until the steps are done.</summary>
+    Public Sub Wait()
+        Dim limit As Date = Now.AddSeconds(60)
+        While Not Done AndAlso Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
 
     Public Sub Start(ByVal ParamArray kroky As Func(Of Form, Boolean)())
         For Each k In kroky
@@ -31,7 +42,7 @@ Public Class Ui
         While steps.Count > 0 AndAlso Now < limit
             Thread.Sleep(150)
             Try
-                Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated)
+                Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso CBool(shown.GetValue(f)))
                 If top IsNot Nothing AndAlso CBool(top.Invoke(steps.Peek, top)) Then
                     steps.Dequeue()
                 End If
