@@ -52,6 +52,7 @@ Public Class Vahy
         End If
         Zmen("INSERT INTO vahy (nazev, port) VALUES (?, ?)", aNazev.Text.Trim, aPort.Text.Trim)
         aNazev.Text = ""
+        aPort.Text = ""
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
