@@ -57,21 +57,9 @@ Public Class Konfigurace
     End Function
 
     Public Shared Sub setKonf(ByVal name As String, ByVal value As String)
-        Dim con As New OleDbConnection(database.ConnStr)
-        Dim del As New OleDbCommand("DELETE FROM konfigurace WHERE nazev=?", con)
-        del.Parameters.AddWithValue("@nazev", name)
-        Dim ins As New OleDbCommand("INSERT INTO konfigurace (nazev, hodnota) VALUES (?, ?)", con)
-        ins.Parameters.AddWithValue("@nazev", name)
-        ins.Parameters.AddWithValue("@hodnota", value)
-        Try
-            con.Open()
-            del.ExecuteNonQuery()
-            ins.ExecuteNonQuery()
-            con.Close()
-            con.Dispose()
+        If database.Execute("DELETE FROM konfigurace WHERE nazev=?", name) AndAlso
+           database.Execute("INSERT INTO konfigurace (nazev, hodnota) VALUES (?, ?)", name, value) Then
             konf(name) = value
-        Catch ex As Exception
-            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
-        End Try
+        End If
     End Sub
 End Class

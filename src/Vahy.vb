@@ -28,36 +28,21 @@ Public Class Vahy
         End Try
     End Sub
 
-    Private Sub Zmen(ByVal sql As String, ByVal ParamArray hodnoty As Object())
-        Dim con As New OleDbConnection(database.ConnStr)
-        Dim cmd As New OleDbCommand(sql, con)
-        For Each h As Object In hodnoty
-            cmd.Parameters.AddWithValue("@p", h)
-        Next
-        Try
-            con.Open()
-            cmd.ExecuteNonQuery()
-            con.Close()
-            con.Dispose()
-        Catch ex As Exception
-            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
-        End Try
-        LoadData()
-    End Sub
-
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If aNazev.Text.Trim = "" Then
             MsgBox("Zadejte název váhy", MsgBoxStyle.Information, "Váhy")
             Return
         End If
-        Zmen("INSERT INTO vahy (nazev, port) VALUES (?, ?)", aNazev.Text.Trim, aPort.Text.Trim)
+        database.Execute("INSERT INTO vahy (nazev, port) VALUES (?, ?)", aNazev.Text.Trim, aPort.Text.Trim)
+        LoadData()
         aNazev.Text = ""
         aPort.Text = ""
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If ListView1.SelectedItems.Count > 0 Then
-            Zmen("DELETE FROM vahy WHERE id=?", CInt(ListView1.SelectedItems(0).Text))
+            database.Execute("DELETE FROM vahy WHERE id=?", CInt(ListView1.SelectedItems(0).Text))
+            LoadData()
         Else
             MsgBox("Vyberte položku ze seznamu", MsgBoxStyle.Information, "Váhy")
         End If

@@ -79,22 +79,9 @@ Public Class vazeni
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim con As New OleDbConnection(database.ConnStr)
-        Dim cmd As New OleDbCommand("INSERT INTO vazeni (idvahy, misto, datum, cas, vaha) VALUES (?, ?, ?, ?, ?)", con)
-        cmd.Parameters.AddWithValue("@idvahy", idVahy)
-        cmd.Parameters.AddWithValue("@misto", misto)
-        cmd.Parameters.AddWithValue("@datum", Today)
-        cmd.Parameters.AddWithValue("@cas", Now)
-        cmd.Parameters.AddWithValue("@vaha", vaha)
-        Try
-            con.Open()
-            cmd.ExecuteNonQuery()
-            con.Close()
-            con.Dispose()
+        If database.Execute("INSERT INTO vazeni (idvahy, misto, datum, cas, vaha) VALUES (?, ?, ?, ?, ?)", idVahy, misto, Today, Now, vaha) Then
             lPort.Text = "Uloženo " & Now.ToLongTimeString & ": " & vaha.ToString
-        Catch ex As Exception
-            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
-        End Try
+        End If
     End Sub
 
     ' A panel taken off the main window stops reading, so that its port is free for the new one.
