@@ -28,7 +28,7 @@ Public Class Form1
                 MsgBox("Vaše trial verze vypršela", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "TRIAL")
                 ' False makes FormClosing skip the exit question once the trial has expired.
                 CloseDialog = False
-                Dispose()
+                Close()
             End If
         Else
             If Konfigurace.FyMacAddr = Konfigurace.MacAddr Then
@@ -148,5 +148,6 @@ Public Class Form1
     Private Sub MazáníProtokolůToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MazáníProtokolůToolStripMenuItem.Click
         Dim p As New mazani
         p.ShowDialog()
+        p.Dispose()
     End Sub
 End Class

@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' The start and the end of the program, run in a child process (Driver), since the program ends
 ''' its process.
 ''' </summary>
@@ -34,7 +34,11 @@ Public Class StartTests
         Sql("INSERT INTO konfigurace VALUES ('trialStart', ?)", Today.AddDays(-29).ToString("yyyy-MM-dd"))
         StringAssert.Contains("Form1|Trial verze zbývá : 1|", RunProgram(Form1.FullPath, "Form1", "Konec", "Yes"))
         Sql("UPDATE konfigurace SET hodnota=? WHERE nazev='trialStart'", Today.AddDays(-30).ToString("yyyy-MM-dd"))
-        Assert.AreEqual("msg|Vaše trial verze vypršela" & vbLf & "ended" & vbLf & "exit 0", RunProgram(Form1.FullPath, "OK", "Form1"))
+        ' The expired trial closes the window through FormClosing, whose End ends the process, also when it starts maximized.
+        For Each runMax As String In {"N", "A"}
+            Sql("UPDATE konfigurace SET hodnota=? WHERE nazev='runMax'", runMax)
+            Assert.AreEqual("msg|Vaše trial verze vypršela" & vbLf & "exit 0", RunProgram(Form1.FullPath, "OK", "Form1"))
+        Next
     End Sub
 
     <Test>
