@@ -1,4 +1,4 @@
-﻿''' <summary>
+''' <summary>
 ''' The start and the end of the program, run in a child process (Driver), since the program ends
 ''' its process.
 ''' </summary>
