@@ -26,6 +26,9 @@ Public Class mazani
                     dr.Close()
                 Catch ex As Exception
                     MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Chyba")
+                    ' Without the whole backup nothing is written or deleted, and the dialog stays open.
+                    cn.Dispose()
+                    Return
                 End Try
                 cn.Close()
                 cn.Dispose()
@@ -57,7 +60,7 @@ Public Class mazani
                 MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Chyba")
             End Try
 
-            ' OK is returned even after an error message.
+            ' OK is returned even after an error message, but not when the backup could not be read.
             DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub

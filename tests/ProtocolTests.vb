@@ -108,4 +108,23 @@ Public Class ProtocolTests
         Assert.AreEqual("Den 1;" & #3/4/2026#.ToShortDateString & ";" & #10:00:00 AM#.ToLongTimeString & ";1;", backup(0))
         StringAssert.StartsWith("Den 2;", backup(1))
     End Sub
+
+    <Test>
+    Public Sub MazaniKeepsEveryRecordWhenTheBackupCannotBeRead()
+        Sql("UPDATE vazeni SET misto=NULL WHERE misto='Den 2'")
+        Dim ui As New Ui
+        ui.Start(Ui.On(Of mazani)(Function(m)
+                                       m.DateTimePicker1.Value = #3/5/2026#
+                                       Ui.Click(m.Button1)
+                                       Return True
+                                   End Function),
+                 ui.Answer("Yes"), ui.Answer("OK"),
+                 Ui.On(Of mazani)(Function(m)
+                                       Ui.Click(m.Button4)
+                                       Return True
+                                   End Function))
+        Assert.AreEqual(DialogResult.Cancel, New mazani().ShowDialog())
+        Assert.AreEqual(4, Sql("SELECT count(*) FROM vazeni"))
+        Assert.IsEmpty(Directory.GetFiles(Path.Combine(Form1.FullPath, "Data"), "backup_*.txt"))
+    End Sub
 End Class
