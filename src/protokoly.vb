@@ -34,7 +34,9 @@ Public Class protokoly
                 ListView1.EndUpdate()
                 dataR.Close()
             Catch ex As Exception
-                ' Read errors land here, so the connection below is still closed.
+                ' Read errors land here, so the connection below is still closed and the list
+                ' repaints again.
+                ListView1.EndUpdate()
                 MsgBox(ex.Message & vbCr & vbCr & System.Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
             conn.Close()
