@@ -55,8 +55,9 @@ Public Class protoedit
         ' this order.
         Dim command As String = "UPDATE vazeni SET pozn=? WHERE id=?"
 
+        ' Declared outside Try, so that a failed update still releases the connection.
+        Dim dbcon As OleDbConnection = Nothing
         Try
-            Dim dbcon As OleDbConnection
             Dim dbcmd As OleDbCommand
             Dim poc As Integer
             dbcon = New OleDbConnection(database.ConnStr)
@@ -73,6 +74,7 @@ Public Class protoedit
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch Err As Exception
             MsgBox(Err.Message & vbCr & vbCr & StackTrace, vbCritical, "Chyba")
+            If dbcon IsNot Nothing Then dbcon.Dispose()
         End Try
     End Sub
 
