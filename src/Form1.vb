@@ -53,10 +53,10 @@ Public Class Form1
     Private Sub LoadVahy(ByVal reload As Boolean)
         If reload Then
             If Panel1.Controls.Count > 0 Then
-                ' Each RemoveAt(0) shifts the rest down, so removing index 0 Count times (bound
-                ' read once) clears the panel; removing index i would skip every other control.
+                ' Disposing control 0 takes it off the panel and shifts the rest down, so doing it
+                ' Count times (bound read once) clears the panel and frees each scale's port and timer.
                 For i As Integer = 0 To Panel1.Controls.Count - 1
-                    Panel1.Controls.RemoveAt(0)
+                    Panel1.Controls(0).Dispose()
                 Next
             End If
             ' A fresh list restarts the count at zero, so reloaded panels begin again at the left
@@ -85,14 +85,14 @@ Public Class Form1
                 End While
                 reader.Close()
             Catch ex As Exception
-                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
+                MsgBox(ex.Message & vbCr & vbCr & ex.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
             ' Reached even when reading fails, because the inner Catch handles reader errors
             ' first.
             con.Close()
             con.Dispose()
         Catch ex As Exception
-            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
+            MsgBox(ex.Message & vbCr & vbCr & ex.StackTrace, MsgBoxStyle.Critical, "Chyba")
 
         End Try
     End Sub
