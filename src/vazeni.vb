@@ -83,12 +83,4 @@ Public Class vazeni
             lPort.Text = "Uloženo " & Now.ToLongTimeString & ": " & vaha.ToString
         End If
     End Sub
-
-    ' A panel taken off the main window stops reading, so that its port is free for the new one.
-    Private Sub vazeni_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
-        If Parent Is Nothing Then
-            Timer1.Stop()
-            SerialPort1.Close()
-        End If
-    End Sub
 End Class
