@@ -59,7 +59,6 @@ Public Class protoedit
         Dim dbcon As OleDbConnection = Nothing
         Try
             Dim dbcmd As OleDbCommand
-            Dim poc As Integer
             dbcon = New OleDbConnection(database.ConnStr)
             dbcmd = New OleDbCommand(command, dbcon)
             dbcmd.Parameters.AddWithValue("@pozn", aPozn.Text)
@@ -67,7 +66,7 @@ Public Class protoedit
             ' stays open.
             dbcmd.Parameters.AddWithValue("@id", CInt(PuvID.Text))
             dbcon.Open()
-            poc = dbcmd.ExecuteNonQuery()
+            dbcmd.ExecuteNonQuery()
             dbcon.Close()
             dbcon.Dispose()
             ' Set only after the update succeeds, which closes the dialog with OK.
