@@ -40,14 +40,14 @@ Public Class protoPreh
 
         Dim strDatumOd As String = ""
         Dim strDatumDo As String = ""
-        Dim myDelimited As String = ""
+        Dim mySql As String = ""
         ' Dates are sent unpadded as year-month-day, e.g. 2024-3-5, inside Access # literals,
         ' without the time of day.
         strDatumOd = datOd.Value.Year & "-" & datOd.Value.Month & "-" & datOd.Value.Day
         strDatumDo = datDo.Value.Year & "-" & datDo.Value.Month & "-" & datDo.Value.Day
-        myDelimited = "select * from vazeni where datum>=#" & strDatumOd & "# and datum<=#" & strDatumDo & "#"
+        mySql = "select * from vazeni where datum>=#" & strDatumOd & "# and datum<=#" & strDatumDo & "#"
         Dim myConnection As New OleDb.OleDbConnection(database.ConnStr)
-        Dim myCommand As New OleDb.OleDbCommand(myDelimited, myConnection)
+        Dim myCommand As New OleDb.OleDbCommand(mySql, myConnection)
         ' Cleared first so a failed or empty read leaves no earlier results behind.
         csvData = ""
         txtData = ""
