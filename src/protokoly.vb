@@ -15,21 +15,21 @@ Public Class protokoly
                 dataR = cmd.ExecuteReader
                 ListView1.Items.Clear()
                 ListView1.BeginUpdate()
-                Dim i1, i2, i3, i4, i5, i6 As String
+                Dim id, misto, datum, cas, vaha, pozn As String
                 Do While dataR.Read()
                     ' Ordinals must match the vazeni column order; ordinal 1 is skipped, and
                     ' GetString or GetDateTime throw on a null field.
-                    i1 = dataR.GetInt32(0)
-                    i2 = dataR.GetString(2)
-                    i3 = dataR.GetDateTime(3).ToShortDateString()
-                    i4 = dataR.GetDateTime(4).ToLongTimeString()
+                    id = dataR.GetInt32(0)
+                    misto = dataR.GetString(2)
+                    datum = dataR.GetDateTime(3).ToShortDateString()
+                    cas = dataR.GetDateTime(4).ToLongTimeString()
                     ' "N" follows the current culture with two decimals, e.g. 1234.5 shows as
                     ' "1,234.50" under en-US.
-                    i5 = dataR.GetDouble(5).ToString("N")
+                    vaha = dataR.GetDouble(5).ToString("N")
                     ' GetValue is used so a null note shows as an empty string instead of failing.
-                    i6 = dataR.GetValue(6).ToString()
+                    pozn = dataR.GetValue(6).ToString()
 
-                    ListView1.Items.Add(New ListViewItem({i1, i2, i3, i4, i5, i6}))
+                    ListView1.Items.Add(New ListViewItem({id, misto, datum, cas, vaha, pozn}))
                 Loop
                 ListView1.EndUpdate()
                 dataR.Close()
