@@ -27,7 +27,7 @@ Partial Class protokoly
         Me.VPopis = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.vDatum = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.vCas = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.cPort = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.vVaha = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.vPozn = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.Button4 = New tools.Button
         Me.Button1 = New tools.Button
@@ -40,7 +40,7 @@ Partial Class protokoly
             Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
         Me.ListView1.BackColor = System.Drawing.SystemColors.Control
         Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.idV, Me.VPopis, Me.vDatum, Me.vCas, Me.cPort, Me.vPozn})
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.idV, Me.VPopis, Me.vDatum, Me.vCas, Me.vVaha, Me.vPozn})
         Me.ListView1.FullRowSelect = true
         Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
         Me.ListView1.Location = New System.Drawing.Point(12, 12)
@@ -69,11 +69,11 @@ Partial Class protokoly
         '
         Me.vCas.Text = "Čas"
         '
-        'cPort
+        'vVaha
         '
-        Me.cPort.Text = "Váha"
-        Me.cPort.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.cPort.Width = 65
+        Me.vVaha.Text = "Váha"
+        Me.vVaha.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.vVaha.Width = 65
         '
         'vPozn
         '
@@ -127,7 +127,7 @@ End Sub
     Friend WithEvents ListView1 As System.Windows.Forms.ListView
     Friend WithEvents idV As System.Windows.Forms.ColumnHeader
     Friend WithEvents VPopis As System.Windows.Forms.ColumnHeader
-    Friend WithEvents cPort As System.Windows.Forms.ColumnHeader
+    Friend WithEvents vVaha As System.Windows.Forms.ColumnHeader
     Friend WithEvents vDatum As System.Windows.Forms.ColumnHeader
     Friend WithEvents vCas As System.Windows.Forms.ColumnHeader
     Friend WithEvents vPozn As System.Windows.Forms.ColumnHeader
